@@ -326,7 +326,7 @@ MsgErr:
 
             ' These checks keep every divisor below non-zero. The west point must lie left of and
             ' above the east point, with a lower longitude and a higher latitude.
-            If Lon1 >= Lon2 Or XO = XE Then
+            If Lon1 >= Lon2 Or XO >= XE Then
                 FlCalculOK = False
             ElseIf YO = YE Then 'pas un axe recta !!
                 FlCalculOK = False

@@ -131,6 +131,7 @@ Public Class SysFSTests
     <Theory>
     <InlineData("LonEgale")>
     <InlineData("XEgal")>
+    <InlineData("XInverse")>
     <InlineData("YEgal")>
     <InlineData("YInverse")>
     <InlineData("LatInverse")>
@@ -139,6 +140,7 @@ Public Class SysFSTests
         Select Case Defaut
             Case "LonEgale" : Gl_Tmp_Pro_LonDecPtEst = 2
             Case "XEgal" : Gl_Tmp_Pro_XptEst = 100
+            Case "XInverse" : Gl_Tmp_Pro_XptOuest = 1150
             Case "YEgal" : Gl_Tmp_Pro_YptEst = 100
             Case "YInverse" : Gl_Tmp_Pro_YptOuest = 1150
             Case "LatInverse" : Gl_Tmp_Pro_LatDecPtEst = 45

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Jobs 1-7: the window as Sub Main builds it, used through its boxes, options and buttons. A box
+''' The window as Sub Main builds it, used through its boxes, options and buttons. A box
 ''' is validated by moving the focus out of it, as leaving it does. Under Mono a message box is a
 ''' form of Application.OpenForms: a timer reads its text and presses OK, so no test waits on it.
 ''' </summary>

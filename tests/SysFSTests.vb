@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Jobs 8-13: the SysFS calls, made as the rest of the program makes them.
+''' The SysFS calls, made as the rest of the program makes them.
 ''' </summary>
 Public Class SysFSTests
 

@@ -123,7 +123,7 @@ MsgErr:
                                     ByRef DistM As Double)
         ' The latitude is in degrees and is turned into radians for the cosine. At 60 degrees,
         ' 0.01 degree gives about 556.6 m.
-        DistM = 111319.444 * DifLon * Math.Cos(lat * 3.141592653589793 / 180)
+        DistM = 111319.444 * DifLon * Math.Cos(lat * Math.PI / 180)
     End Sub
 
     Public Sub Syc_ConfDWDW(ByRef DWHI As Long, _
@@ -293,8 +293,8 @@ MsgErr:
             Gl_Tmp_Pro_NWLatDec = Gl_Tmp_Pro_LatDecCenterTrack + Gl_Tmp_Pro_YCenterTrack * Gl_Tmp_Pro_LatMparPixel / 111319.444
             ' The last pixel index is size minus 1, so this is the latitude of the bottom row.
             Gl_Tmp_Pro_SELatDec = Gl_Tmp_Pro_NWLatDec - (Gl_Tmp_Pro_HauteurBmpIn - 1) * Gl_Tmp_Pro_LatMparPixel / 111319.444
-            Gl_Tmp_Pro_NWLonDec = Gl_Tmp_Pro_LonDecCenterTrack - Gl_Tmp_Pro_XCenterTrack * Gl_Tmp_Pro_LonMparPixel / (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * 3.141592653589793 / 180))
-            Gl_Tmp_Pro_SELonDec = Gl_Tmp_Pro_NWLonDec + (Gl_Tmp_Pro_LargeurBmpIn - 1) * Gl_Tmp_Pro_LonMparPixel / (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * 3.141592653589793 / 180))
+            Gl_Tmp_Pro_NWLonDec = Gl_Tmp_Pro_LonDecCenterTrack - Gl_Tmp_Pro_XCenterTrack * Gl_Tmp_Pro_LonMparPixel / (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * Math.PI / 180))
+            Gl_Tmp_Pro_SELonDec = Gl_Tmp_Pro_NWLonDec + (Gl_Tmp_Pro_LargeurBmpIn - 1) * Gl_Tmp_Pro_LonMparPixel / (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * Math.PI / 180))
 
             ' The reference points are replaced by the corners, so the two-point branch rebuilds
             ' the same framing.
@@ -358,7 +358,7 @@ MsgErr:
                 Gl_Tmp_Pro_LatMparPixel = Math.Abs((Gl_Tmp_Pro_NWLatDec - Gl_Tmp_Pro_SELatDec)) * _
                     111319.444 / (Gl_Tmp_Pro_HauteurBmpIn - 1)
                 Gl_Tmp_Pro_LonMparPixel = Math.Abs((Gl_Tmp_Pro_NWLonDec - Gl_Tmp_Pro_SELonDec)) * _
-                    (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * 3.141592653589793 / 180)) / (Gl_Tmp_Pro_LargeurBmpIn - 1)
+                    (111319.444 * Math.Cos(Gl_Tmp_Pro_LatDecCenterTrack * Math.PI / 180)) / (Gl_Tmp_Pro_LargeurBmpIn - 1)
 
             End If
         End If

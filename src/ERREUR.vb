@@ -22,17 +22,17 @@ Module ERREUR
             Msg = ""
         End If
         Select Case Type
-            Case 64 '-- info --
+            Case MsgBoxStyle.Information '-- info --
                 Titre = "Information"
-                WStyl = 64
+                WStyl = MsgBoxStyle.Information
                 Return MsgBox("(" & WErr.ToString & ") " & Msg, WStyl + MsgBoxStyle.OkOnly, Titre)
-            Case 32 '-- question --
+            Case MsgBoxStyle.Question '-- question --
                 Titre = "Question ?"
-                WStyl = 32
+                WStyl = MsgBoxStyle.Question
                 Return MsgBox("(" & WErr.ToString & ") " & Msg, WStyl + MsgBoxStyle.YesNo, Titre)
             Case Else '-- erreur --
                 Titre = "Error !!"
-                WStyl = 48
+                WStyl = MsgBoxStyle.Exclamation
                 Return MsgBox("(" & WErr.ToString & ") " & Msg, WStyl + MsgBoxStyle.OkOnly, Titre)
         End Select
 

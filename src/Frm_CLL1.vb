@@ -96,8 +96,6 @@ Public Class Frm_CLL1
             RLon3.Text = SYST.PTrim_CStr(SYST.CV_Dble_CLng(XLon3 * 1000000) / 1000000)
             RLat3a.Text = Com_TrStrLatMil(XLat3)
             RLon3a.Text = Com_TrStrLonMil(XLon3)
-            Dim X As Double
-            X = SYST.CV_Dble_CLng(XLat3)
 
         End If
 

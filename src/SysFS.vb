@@ -168,20 +168,20 @@ MsgErr:
         Dim Lt As Double
         Dim Ent1 As Integer
         Dim EntrLat As Integer
-        Dim g2b As Double
-        Dim MesureLat As Short
+        Dim Reste As Double
+        Dim SigneLat As Short
         Dim LTmp As String
         Dim Pt As Short
         Lt = Math.Abs(Lat)
-        MesureLat = System.Math.Sign(Lat)
+        SigneLat = System.Math.Sign(Lat)
         Ent1 = Mth_PartEnt(Lt)
         ' The fraction becomes seconds, then splits into minutes and seconds. Example: 45.5125
         ' gives N45:30:45.0000.
-        g2b = (Lt - Ent1) * 3600
-        EntrLat = Mth_PartEnt(g2b / 60)
-        g2b = g2b - EntrLat * 60
+        Reste = (Lt - Ent1) * 3600
+        EntrLat = Mth_PartEnt(Reste / 60)
+        Reste = Reste - EntrLat * 60
         ' A zero value has sign 0 and prints as N.
-        If MesureLat = -1 Then
+        If SigneLat = -1 Then
             LTmp = "S"
         Else
             LTmp = "N"
@@ -189,7 +189,7 @@ MsgErr:
         LTmp = LTmp & _
                 String.Format("{0:00}", Ent1) & ":" & _
                 String.Format("{0:00}", EntrLat) & ":" & _
-                String.Format("{0:00.0000}", g2b)
+                String.Format("{0:00.0000}", Reste)
         ' Only the first comma from a culture decimal separator becomes a point, so the text
         ' matches the parser.
         Pt = InStr(1, LTmp, ",", CompareMethod.Text)
@@ -200,19 +200,19 @@ MsgErr:
         Dim Lt As Double
         Dim Ent1 As Integer
         Dim EntrLon As Integer
-        Dim g2b As Double
-        Dim MesureLon As Short
+        Dim Reste As Double
+        Dim SigneLon As Short
         Dim LTmp As String
         Dim Pt As Short
         Lt = Math.Abs(Lon)
-        MesureLon = System.Math.Sign(Lon)
+        SigneLon = System.Math.Sign(Lon)
 
         'Calcul Lon
         Ent1 = Mth_PartEnt(Lt)
-        g2b = (Lt - Ent1) * 3600
-        EntrLon = Mth_PartEnt(g2b / 60)
-        g2b = g2b - EntrLon * 60
-        If MesureLon = -1 Then
+        Reste = (Lt - Ent1) * 3600
+        EntrLon = Mth_PartEnt(Reste / 60)
+        Reste = Reste - EntrLon * 60
+        If SigneLon = -1 Then
             LTmp = "W"
         Else
             LTmp = "E"
@@ -220,7 +220,7 @@ MsgErr:
         LTmp = LTmp & _
                 String.Format("{0:000}", Ent1) & ":" & _
                 String.Format("{0:00}", EntrLon) & ":" & _
-                String.Format("{0:00.0000}", g2b)
+                String.Format("{0:00.0000}", Reste)
         Pt = InStr(1, LTmp, ",", CompareMethod.Text)
         If Pt Then Mid(LTmp, Pt, 1) = "."
         Com_TrStrLon = LTmp
@@ -229,53 +229,53 @@ MsgErr:
         Dim Lt As Double
         Dim Ent1 As Integer
         Dim EntrLon As Double
-        Dim g2b As Double
-        Dim MesureLon As Short
+        Dim Reste As Double
+        Dim SigneLon As Short
         Dim LTmp As String
         Lt = Math.Abs(Lon) * 60
-        MesureLon = System.Math.Sign(Lon)
+        SigneLon = System.Math.Sign(Lon)
 
         ' The value is in minutes here. Example: 2.51 gives 150.6, which prints as E2*30.6000'.
         EntrLon = Lt Mod 60
         Ent1 = CInt((Lt - EntrLon) / 60)
-        g2b = Lt - Ent1 * 60
+        Reste = Lt - Ent1 * 60
         ' This brings the minutes back into 0–60 when Ent1 came out one too high.
-        If g2b < 0 Then g2b = g2b + 60 : Ent1 = Ent1 - 1
+        If Reste < 0 Then Reste = Reste + 60 : Ent1 = Ent1 - 1
 
         LTmp = ""
-        If MesureLon = -1 Then
+        If SigneLon = -1 Then
             LTmp = LTmp & "W"
         Else
             LTmp = LTmp & "E"
         End If
         LTmp = LTmp & _
                 String.Format("{0:##0}", Ent1) & "*" & _
-                String.Format("{0:#0.0000}", g2b) & "'"
+                String.Format("{0:#0.0000}", Reste) & "'"
         Com_TrStrLonMil = LTmp
     End Function
     Public Function Com_TrStrLatMil(ByRef Lat As Double) As String
         Dim Lt As Double
         Dim Ent1 As Integer
         Dim EntrLat As Double
-        Dim g2b As Double
-        Dim MesureLat As Short
+        Dim Reste As Double
+        Dim SigneLat As Short
         Dim LTmp As String
         Lt = Math.Abs(Lat) * 60
-        MesureLat = System.Math.Sign(Lat)
+        SigneLat = System.Math.Sign(Lat)
 
         EntrLat = Lt Mod 60
         Ent1 = CInt((Lt - EntrLat) / 60)
-        g2b = Lt - Ent1 * 60
-        If g2b < 0 Then g2b = g2b + 60 : Ent1 = Ent1 - 1
+        Reste = Lt - Ent1 * 60
+        If Reste < 0 Then Reste = Reste + 60 : Ent1 = Ent1 - 1
 
-        If MesureLat = -1 Then
+        If SigneLat = -1 Then
             LTmp = "S"
         Else
             LTmp = "N"
         End If
         LTmp = LTmp & _
                 String.Format("{0:##0}", Ent1) & "*" & _
-                String.Format("{0:#0.0000}", g2b) & "'"
+                String.Format("{0:#0.0000}", Reste) & "'"
         Com_TrStrLatMil = LTmp
     End Function
     ''' <summary>
